@@ -51,7 +51,7 @@ Partial Class EMR_SurgeryConsent
             Else
                 objConsentDto.OPIP = "I"
             End If
-            objConsentDto.Treatment = paramData("treatment").Replace("'", "''")
+            objConsentDto.Treatment = paramData("treatment")
             objConsentDto.DpCode = paramData("dpcode")
             objConsentDto.SurgeryType = paramData("surgerytype")
             objConsentDto.LocalAnaesthesia = paramData("local")
@@ -304,7 +304,7 @@ Partial Class EMR_SurgeryConsent
 
             Dim theaterData As New DataTable()
             Dim assessmentEnabled As String = theaterBll.GetAssessmentEnabled
-            theaterData = theaterBll.GetMasterData(Request("IPNo"), Request("Ptno"), Request("VisitNo"), "", "")
+            theaterData = theaterBll.GetMasterData(Request("IPNo"), Request("PT_NO"), Request("VisitNo"), "", "")
 
             If Not IsNothing(theaterData) Then
                 Dim theaterDataCopy As DataTable
