@@ -8,10 +8,9 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class emr_surgeryconsent_aspx
         Inherits Global.EMR_SurgeryConsent
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
-
-        Private Shared __stringResource As Object
 
         Private Shared __fileDependencies As Object
 
@@ -20,7 +19,6 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/EMR/SurgeryConsent.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
                 Dim dependencies(1) As String
                 dependencies(0) = "~/EMR/SurgeryConsent.aspx"
                 dependencies(1) = "~/EMR/SurgeryConsent.aspx.vb"
@@ -126,28 +124,91 @@ Namespace ASP
             parameterContainer.Controls(2).RenderControl(__w)
             parameterContainer.Controls(3).RenderControl(__w)
             parameterContainer.Controls(4).RenderControl(__w)
-            Me.WriteUTF8ResourceString(__w, 0, 614, True)
+            __w.Write(vbCrLf & "    ")
             parameterContainer.Controls(5).RenderControl(__w)
             parameterContainer.Controls(6).RenderControl(__w)
-            Me.WriteUTF8ResourceString(__w, 614, 882, True)
-            __w.Write(DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture))
-            Me.WriteUTF8ResourceString(__w, 1496, 3204, True)
+            __w.Write(vbCrLf & "    <script type=""text/javascript"" src=""../javascript/jquery/jquery.min.js""></script>" &
+                      vbCrLf & "    <script type=""text/javascript"">" &
+                      vbCrLf & "        function ShowError(title, message) {" &
+                      vbCrLf & "            alert(title + ': ' + message);" &
+                      vbCrLf & "        }" &
+                      vbCrLf & "        var RefreshParen = false;" &
+                      vbCrLf & "        function PageLoad() {" &
+                      vbCrLf & "             RefreshParen = true;" &
+                      vbCrLf & "            var paramData = {};" &
+                      vbCrLf & "            paramData.action = 'GetDate';" &
+                      vbCrLf & "            PageMethods.GetServerDate(paramData, OnGetDatesucess, OnGetDatesucessError);" &
+                      vbCrLf & "            //Open Popup for Edit" &
+                      vbCrLf & "            function OnGetDatesucess(result) {" &
+                      vbCrLf & "                if (result != """") {" &
+                      vbCrLf & "                       document.getElementById(""")
+            __w.Write(hdnDocode.ClientID)
+            __w.Write(""").value = '")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("DoCode")))
-            Me.WriteUTF8ResourceString(__w, 4700, 3186, True)
-            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("Pt_No")))
-            __w.Write("';" & vbCrLf & "                paramData.docode = '")
+            __w.Write("';" &
+                      vbCrLf & "                        document.getElementById(""")
+            __w.Write(hdndpcode.ClientID)
+            __w.Write(""").value = '")
+            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("PT_NO")))
+            __w.Write("';" &
+                      vbCrLf &
+                      vbCrLf & "                        var paramData = {};" &
+                      vbCrLf & "                        paramData.doctorcode = '")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("DoCode")))
-            __w.Write("';" & vbCrLf & "                paramData.dpcode = $('#hdndpcode').val();" & vbCrLf & "                if ('")
+            __w.Write("';" &
+                      vbCrLf & "                        paramData.dpcode = $('#hdndpcode').val();" &
+                      vbCrLf & "                        if ('")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("OPIP")))
-            __w.Write("' == ""IP"") {" & vbCrLf & "                    paramData.visitNo = '")
+            __w.Write("' == ""IP"") {" &
+                      vbCrLf & "                            paramData.visitNo = '")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("IpNo")))
-            __w.Write("';" & vbCrLf & "                } else {" & vbCrLf & "                    paramData.visitNo = '")
+            __w.Write("';" &
+                      vbCrLf & "                        } else {" &
+                      vbCrLf & "                            paramData.visitNo = '")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("VisitNo")))
-            __w.Write("';" & vbCrLf & "                }" & vbCrLf & "                paramData.opip = '")
+            __w.Write("';" &
+                      vbCrLf & "                        }" &
+                      vbCrLf & "                        paramData.opip = '")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("OPIP")))
-            Me.WriteUTF8ResourceString(__w, 7886, 2351, True)
+            __w.Write("'" &
+                      vbCrLf & "                        var paramList = 'RequestType=GetSurgeryConsent';" &
+                      vbCrLf & "                        paramList += '<|>docode=' + '")
+            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("DoCode")))
+            __w.Write("' + '&pt_no=' + '")
+            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("Pt_No")))
+            __w.Write("';" &
+                      vbCrLf & "                        PageMethods.GetServerDate(paramData, OnSuccess, function (err) { alert(err._message); });" &
+                      vbCrLf & "                        //for IP surgery consent" &
+                      vbCrLf & "                        var paramData = {};" &
+                      vbCrLf & "                        paramData.doctorcode = '")
+            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("DoCode")))
+            __w.Write("';" &
+                      vbCrLf & "                        paramData.dpcode = $('#hdndpcode').val();" &
+                      vbCrLf & "                        if ('")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("OPIP")))
-            Me.WriteUTF8ResourceString(__w, 10237, 599, True)
+            __w.Write("' == ""IP"") {" &
+                      vbCrLf & "                            paramData.visitNo = '")
+            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("IpNo")))
+            __w.Write("';" &
+                      vbCrLf & "                        } else {" &
+                      vbCrLf & "                            paramData.visitNo = '")
+            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("VisitNo")))
+            __w.Write("';" &
+                      vbCrLf & "                        }" &
+                      vbCrLf & "                        paramData.opip = '")
+            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("OPIP")))
+            __w.Write("'" &
+                      vbCrLf & "                        var paramList = 'RequestType=GetSurgeryPTAck';" &
+                      vbCrLf & "                        PageMethods.GetServerDate(paramData, OnSuccess2, function (err) { alert(err._message); });" &
+                      vbCrLf &
+                      vbCrLf & "                } else {" &
+                      vbCrLf &
+                      vbCrLf & "                    var surgType = $(""#hdnType"").val() == ""S"" ? ""49"" : ""50"";" &
+                      vbCrLf & "                    var langauge = $('#drpLanguage').val();" &
+                      vbCrLf & "                    if (surgType == '49' && langauge == '2') {" &
+                      vbCrLf & "                        translatetoRegional();" &
+                      vbCrLf & "                    } else {" &
+                      vbCrLf & "                        parent.openPopup(""../EMR/SurgeryConsentAck.aspx?PT_NO="" + '")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("PT_NO")))
             __w.Write("' + ""&DoCode="" + '")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("DoCode")))
@@ -155,17 +216,17 @@ Namespace ASP
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("VisitNo")))
             __w.Write("' + ""&ConsentCode="" + $(""#hdnconsentcode"").val() + ""&Type="" + surgType + ""&Language="" + langauge + ""&IpNo="" + '")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("IpNo")))
-            Me.WriteUTF8ResourceString(__w, 10836, 3549, True)
-            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("pt_no")))
-            __w.Write("';" & vbCrLf & "            if ('")
-            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("OPIP")))
-            __w.Write("' == ""IP"") {" & vbCrLf & "                paramData.visitno = '")
-            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("IpNo")))
-            __w.Write("';" & vbCrLf & "            } else {" & vbCrLf & "                paramData.visitno = '")
-            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("VisitNo")))
-            __w.Write("';" & vbCrLf & "            }  " & vbCrLf & "            paramData.docode = '")
-            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("DoCode")))
-            Me.WriteUTF8ResourceString(__w, 14385, 2885, True)
+            __w.Write("', ""Consent For Surgery/Treatment"", 900, 500, 0, 0, ""resizable=yes,scrollbars=yes,toolbar=no,top=50,left=150,directories=no,status=no"");" &
+                      vbCrLf & "                    }" &
+                      vbCrLf & "                }" &
+                      vbCrLf & "            }" &
+                      vbCrLf & "            function OnGetDatesucessError(error) {" &
+                      vbCrLf & "                alert(error._message);" &
+                      vbCrLf & "            }" &
+                      vbCrLf & "        }" &
+                      vbCrLf & "       " &
+                      vbCrLf & "    </script>" &
+                      vbCrLf)
         End Sub
 
         <DebuggerNonUserCode()>
@@ -278,7 +339,22 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control11(ByVal __ctrl As Control)
             Dim __parser As IParserAccessor = __ctrl
-            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(17270, 1149, True))
+            __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    <table style=""width: 100%;"">" &
+                                                           vbCrLf & "                        <tr >" &
+                                                           vbCrLf & "                            <td style=""width: 5%; text-align: left;"" class=""DisplayFont TDPart"">" &
+                                                           vbCrLf & "                                " &
+                                                           vbCrLf & "                            </td>" &
+                                                           vbCrLf & "                            " &
+                                                           vbCrLf & "                            <td style=""width: 10%; text-align: left;"" class=""DisplayFont TDPart"">Date" &
+                                                           vbCrLf & "                            </td>" &
+                                                           vbCrLf & "                            <td style=""width: 20%; text-align: left;"" class=""DisplayFont TDPart"">Doctor Name" &
+                                                           vbCrLf & "                            </td>" &
+                                                           vbCrLf & "                            <td style=""width: 40%; text-align: left;"" class=""DisplayFont TDPart"">Name Of Surgery" &
+                                                           vbCrLf & "                            </td>" &
+                                                           vbCrLf & "                             <td style=""width: 15%; text-align: center;"" class=""DisplayFont TDPart""></td>" &
+                                                           vbCrLf & "                        </tr>" &
+                                                           vbCrLf & "                    </table>" &
+                                                           vbCrLf & "                "))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -567,7 +643,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control27(ByVal __ctrl As Control)
             Dim __parser As IParserAccessor = __ctrl
-            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(18419, 914, True))
+            __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            "))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -804,7 +880,9 @@ Namespace ASP
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <div id=""SummaryDiv"" style=""width: 100%; padding: 3px !important; box-sizing: border-box;"">" & vbCrLf & "        <div class=""TitleDisplay"">" & vbCrLf & "            "))
             titleLabel = Me.__BuildControllblTitle()
             __parser.AddParsedSubObject(titleLabel)
-            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(19333, 1390, True))
+            __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            Surgeon<font color=""red""> * :</font>" &
+                                                           vbCrLf & "                " &
+                                                           vbCrLf & "                "))
             surgeonText = Me.__BuildControltxtSurgeon()
             __parser.AddParsedSubObject(surgeonText)
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            "))
@@ -837,7 +915,9 @@ Namespace ASP
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            <div id=""divTreatment"" style=""display: none;"">" & vbCrLf & "                "))
             treatmentText = Me.__BuildControltxtTreatment()
             __parser.AddParsedSubObject(treatmentText)
-            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(20723, 1596, True))
+            __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            </div>" &
+                                                           vbCrLf & "            &nbsp;" &
+                                                           vbCrLf & "            "))
             loadButton = Me.__BuildControlbtnLoad()
             __parser.AddParsedSubObject(loadButton)
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    </div>" & vbCrLf & "    "))
@@ -862,7 +942,6 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Protected Overrides Sub FrameworkInitialize()
             MyBase.FrameworkInitialize()
-            Me.SetStringResourcePointer(__stringResource, 0)
             Me.__BuildControlTree(Me)
             Me.AddWrappedFileDependencies(__fileDependencies)
             Me.Request.ValidateInput()

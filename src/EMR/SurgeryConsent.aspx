@@ -13,7 +13,11 @@
         type="text/css" />
     
     <link href="../CSS/jquery.datetimepicker.css" rel="stylesheet" type="text/css" />
+    <script type="text/javascript" src="../javascript/jquery/jquery.min.js"></script>
     <script type="text/javascript">
+        function ShowError(title, message) {
+            alert(title + ': ' + message);
+        }
         var RefreshParen = false;
         function PageLoad() {
              RefreshParen = true;
