@@ -35,9 +35,8 @@ start() {
 }
 
 stop() {
-    [ -f .run/nginx.pid ] && nginx -p "$PWD/" -c nginx.conf -s stop
-    [ -f .run/mono.pid ] && kill "$(cat .run/mono.pid)" 2>/dev/null
-    rm -f .run/mono.pid
+    if [ -f .run/nginx.pid ]; then nginx -p "$PWD/" -c nginx.conf -s stop || true; fi
+    if [ -f .run/mono.pid ]; then kill "$(cat .run/mono.pid)" 2>/dev/null || true; rm .run/mono.pid; fi
     if [ -f .run/postgresql-started ]; then
         service postgresql stop
         rm .run/postgresql-started
