@@ -3,14 +3,7 @@ Imports Xunit
 
 'The page methods, called as the page's scripts call them.
 Public Class ConsentTests
-    Private ReadOnly Doctor As String = Site.NewCode("D")
-    Private ReadOnly Patient As String = Site.NewCode("P")
-    Private ReadOnly Visit As String = Site.NewCode("V")
-    Private ReadOnly Page As New Site()
-
-    Public Sub New()
-        Site.AddDoctor(Doctor, "Dr. Rao", "SURG")
-    End Sub
+    Inherits VisitTest
 
     Public Shared Function Consent(ByVal patient As String, ByVal visit As String, ByVal doctor As String, ByVal consentCode As String, ByVal type As String,
                                    ByVal codes() As String, ByVal names() As String, Optional ByVal treatment As String = "Consent",

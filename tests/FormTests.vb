@@ -2,13 +2,9 @@ Imports Xunit
 
 'The form's jobs as a doctor does them: the page opened after sign-in, then its postbacks.
 Public Class FormTests
-    Private ReadOnly Doctor As String = Site.NewCode("D")
-    Private ReadOnly Patient As String = Site.NewCode("P")
-    Private ReadOnly Visit As String = Site.NewCode("V")
-    Private ReadOnly Page As New Site()
+    Inherits VisitTest
 
     Public Sub New()
-        Site.AddDoctor(Doctor, "Dr. Rao", "SURG")
         Site.AddRequest(Patient, Visit, Nothing, "Appendectomy", "S100", Doctor)
         Site.AddRequest(Patient, Visit, Nothing, "Hernia repair", "S200", Doctor)
     End Sub

@@ -97,3 +97,15 @@ Public Class Site
               "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, 'Dr. ' || @p5, '2027-01-05 14:30')", ptNo, visitNo, ipNo, surgeryName, surgeryCode, doctorCode)
     End Sub
 End Class
+
+'A test with a doctor and a patient's visit of its own, and the site to open.
+Public MustInherit Class VisitTest
+    Protected ReadOnly Doctor As String = Site.NewCode("D")
+    Protected ReadOnly Patient As String = Site.NewCode("P")
+    Protected ReadOnly Visit As String = Site.NewCode("V")
+    Protected ReadOnly Page As New Site()
+
+    Protected Sub New()
+        Site.AddDoctor(Doctor, "Dr. Rao", "SURG")
+    End Sub
+End Class

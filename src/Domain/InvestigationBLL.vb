@@ -20,12 +20,10 @@ Namespace Cylaza.Mediware.CAS.Domain
                                   "dp_code = @p6, selection_type = @p7, anaesconsentyesno = @p8, surgery_date = @p9 WHERE consentcode = @p10", values).ExecuteNonQuery()
                     CreateCommand(connection, "DELETE FROM consent_procedures WHERE consentcode = @p0", consentCode).ExecuteNonQuery()
                 End If
-                If surgeryCodes IsNot Nothing Then
-                    For i As Integer = 0 To surgeryCodes.Length - 1
-                        CreateCommand(connection, "INSERT INTO consent_procedures (consentcode, surgcode, description) VALUES (@p0, @p1, @p2)",
-                                      consentCode, surgeryCodes(i), surgeryNames(i)).ExecuteNonQuery()
-                    Next
-                End If
+                For i As Integer = 0 To surgeryCodes.Length - 1
+                    CreateCommand(connection, "INSERT INTO consent_procedures (consentcode, surgcode, description) VALUES (@p0, @p1, @p2)",
+                                  consentCode, surgeryCodes(i), surgeryNames(i)).ExecuteNonQuery()
+                Next
                 transaction.Commit()
                 Return consentCode.ToString()
             End Using
