@@ -6,7 +6,6 @@
 #   test:  start, the tests of tests/, stop.
 set -euo pipefail
 cd "$(dirname "$0")"
-export MONO_IOMAP=all
 
 psql_admin() { runuser -u postgres -- psql -X -tAq "$@"; }
 
