@@ -181,7 +181,7 @@ Partial Class EMR_SurgeryConsent
                     lblProcName = rptProcedure.Items(i).FindControl("lblProcedure")
                     hdnProcdCode = rptProcedure.Items(i).FindControl("hdnProcdCode")
                     If hdnProcdCode.Value <> e.CommandArgument.ToString Then
-                        dtProcedureData.Rows.Add(lblProcName.Text, hdnProcdCode.Value)
+                        dtProcedureData.Rows.Add(HttpUtility.HtmlDecode(lblProcName.Text), hdnProcdCode.Value)
                     End If
                 Next
 
@@ -216,7 +216,7 @@ Partial Class EMR_SurgeryConsent
                     RunScript("ShowError('Warning','Procedure Already Selected');")
                     Return False
                 End If
-                dtProcedureData.Rows.Add(lblProcName.Text, hdnProcdCode.Value)
+                dtProcedureData.Rows.Add(HttpUtility.HtmlDecode(lblProcName.Text), hdnProcdCode.Value)
             Next
 
             If Not hidProcedureCOde.Value = String.Empty Then
@@ -355,13 +355,13 @@ Partial Class EMR_SurgeryConsent
                     lblProcName = rptProcedure.Items(i).FindControl("lblProcedure")
                     hdnProcdCode = rptProcedure.Items(i).FindControl("hdnProcdCode")
                     For j As Integer = 0 To rptSurgeryRequest.Items.Count - 1
-                        If CType(rptSurgeryRequest.Items(j).FindControl("hidSurno"), HtmlInputHidden).Value = e.CommandArgument.ToString AndAlso CType(rptSurgeryRequest.Items(j).FindControl("hdnSurgeryName"), HtmlInputHidden).Value = lblProcName.Text Then
+                        If CType(rptSurgeryRequest.Items(j).FindControl("hidSurno"), HtmlInputHidden).Value = e.CommandArgument.ToString AndAlso CType(rptSurgeryRequest.Items(j).FindControl("hdnSurgeryName"), HtmlInputHidden).Value = HttpUtility.HtmlDecode(lblProcName.Text) Then
                             RunScript("ShowError('Warning','Surgery Already Selected');")
                             Return
                         End If
                     Next
                     If hdnProcdCode.Value <> e.CommandArgument.ToString Then
-                        dtProcedureData.Rows.Add(lblProcName.Text, hdnProcdCode.Value)
+                        dtProcedureData.Rows.Add(HttpUtility.HtmlDecode(lblProcName.Text), hdnProcdCode.Value)
                     End If
                 Next
 

@@ -15,12 +15,18 @@ Public Class FormTests
 
     <Fact>
     Public Sub OpeningTheFormListsTheSurgeryRequestsAndTheDepartment()
+        Site.AddRequest(Patient, Visit, Nothing, "O'Neil flap <2 cm", "S300", Doctor)
+        Site.Query("UPDATE surgery_requests SET doctorname = 'Dr. Rao & Rao' WHERE pt_no = @p0 AND surgerycode = 'S300'", Patient)
         OpenForm()
         Assert.Contains("Name Of Surgery", Page.Html)
         Assert.Contains("Appendectomy", Page.Html)
         Assert.Contains("Hernia repair", Page.Html)
         Assert.Contains("05/01/2027 02:30:00 PM", Page.Html)
         Assert.Equal("SURG", Page.FieldValue("hdndpcode"))
+        Assert.Contains("title=' O&#39;Neil flap &lt;2 cm'", Page.Html)
+        Assert.DoesNotContain("O'Neil", Page.Html)
+        Assert.DoesNotContain("Rao & Rao", Page.Html)
+        Assert.DoesNotContain("<2 cm", Page.Html)
     End Sub
 
     <Fact>
@@ -67,9 +73,11 @@ Public Class FormTests
     <Fact>
     Public Sub AddingAProcedureByNameListsIt()
         OpenForm()
-        Page.PostBack("__EVENTTARGET", "BtnNameofProcd", "txtNameofProcedure", "Biopsy", "hidProcedureCOde", "P10")
-        Assert.Equal({"Biopsy"}, Page.Procedures())
+        Page.PostBack("__EVENTTARGET", "BtnNameofProcd", "txtNameofProcedure", "Excision <2 cm & drain", "hidProcedureCOde", "P10")
+        Assert.Equal({"Excision <2 cm & drain"}, Page.Procedures())
         Assert.Equal("", Page.FieldValue("txtNameofProcedure"))
+        Page.Click("imgAddSurgery", 0)
+        Assert.Equal({"Excision <2 cm & drain", "Appendectomy"}, Page.Procedures())
     End Sub
 
     <Fact>

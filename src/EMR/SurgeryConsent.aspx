@@ -134,13 +134,13 @@
 
                         </td>
                         <td style="width: 10%; white-space: initial; text-align: left;" >
-                            <%#If(Container.DataItem("DoctorName") = "Dr.", "", Container.DataItem("DoctorName"))%>
+                            <%#:If(Container.DataItem("DoctorName") = "Dr.", "", Container.DataItem("DoctorName"))%>
                             <input type="hidden" id="hdnSurDocName" value='<%#Container.DataItem("DoctorName")%>' runat="server" />
                             <input type="hidden" id="hdnDoctorCode" value='<%#Container.DataItem("DoctorCode")%>' runat="server" />
                         </td>
 
-                        <td style="width: 10%; white-space: initial; text-align: left;" title=' <%#Container.DataItem("SurgeryName")%>' >
-                           <%#Container.DataItem("SurgeryName")%>
+                        <td style="width: 10%; white-space: initial; text-align: left;" title=' <%#:Container.DataItem("SurgeryName")%>' >
+                           <%#:Container.DataItem("SurgeryName")%>
                             <input type="hidden" id="hdnsurCode" value='<%#Container.DataItem("SurgeryCode")%>' runat="server" />
                             <input type="hidden" id="hdnSurgeryName" value='<%#Container.DataItem("SurgeryName")%>' runat="server" />
                         </td>                        
@@ -177,7 +177,7 @@
                                         <%#Container.ItemIndex+1%>
                                     </td>
                                     <td style="width: 88%;">
-                                        <asp:Label ID="lblProcedure" runat="server" Text='<%#Container.DataItem("Description")%>'></asp:Label>
+                                        <asp:Label ID="lblProcedure" runat="server" Text='<%#:Container.DataItem("Description")%>'></asp:Label>
                                         <input type="hidden" id="hdnProcdCode" value='<%#Container.DataItem("SurgCODE")%>'
                                             runat="server" />
                                         <input type="hidden" id="hdnSurgeryname" value='<%#Container.DataItem("Description")%>'
