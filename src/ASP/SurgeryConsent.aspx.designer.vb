@@ -450,7 +450,7 @@ Namespace ASP
         Public Sub __DataBind__control18(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-            target.SetDataBoundString(0, HttpUtility.HtmlEncode(Convert.ToString(If(Container.DataItem("DoctorName") = "Dr.", "", Container.DataItem("DoctorName")), CultureInfo.CurrentCulture)))
+            target.SetDataBoundString(0, System.Web.HttpUtility.HtmlEncode(Convert.ToString(If(Container.DataItem("DoctorName") = "Dr.", "", Container.DataItem("DoctorName")), CultureInfo.CurrentCulture)))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -499,8 +499,8 @@ Namespace ASP
         Public Sub __DataBind__control21(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-            target.SetDataBoundString(0, HttpUtility.HtmlEncode(Convert.ToString(Container.DataItem("SurgeryName"), CultureInfo.CurrentCulture)))
-            target.SetDataBoundString(1, HttpUtility.HtmlEncode(Convert.ToString(Container.DataItem("SurgeryName"), CultureInfo.CurrentCulture)))
+            target.SetDataBoundString(0, System.Web.HttpUtility.HtmlEncode(Convert.ToString(Container.DataItem("SurgeryName"), CultureInfo.CurrentCulture)))
+            target.SetDataBoundString(1, System.Web.HttpUtility.HtmlEncode(Convert.ToString(Container.DataItem("SurgeryName"), CultureInfo.CurrentCulture)))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -675,7 +675,7 @@ Namespace ASP
         Public Sub __DataBinding__control30(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As Label = CType(sender, Label)
             Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-            target.Text = HttpUtility.HtmlEncode(Convert.ToString(Container.DataItem("Description"), CultureInfo.CurrentCulture))
+            target.Text = System.Web.HttpUtility.HtmlEncode(Convert.ToString(Container.DataItem("Description"), CultureInfo.CurrentCulture))
         End Sub
 
         <DebuggerNonUserCode()>
